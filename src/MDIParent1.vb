@@ -1,0 +1,162 @@
+Imports System.IO
+
+Public Class MDIParent1
+    ''' <summary>
+    ''' Count of notes made so far. It is never lowered, so closing a note does not free its number
+    ''' or its slot.
+    ''' </summary>
+    Dim childForm As Integer = 0
+    ''' <summary>
+    ''' Slots 1 to 100 hold notes. Slot 0 stays empty because the counter is raised before each
+    ''' store.
+    ''' </summary>
+    Dim childForms(100) As Form1
+    Private Sub ShowNewForm(ByVal sender As Object, ByVal e As EventArgs)
+        ' Create a new instance of the form to be created as a child form
+        ' Make the new instance as the MDI child of this form
+
+        childForm = childForm + 1
+
+        childForms(childForm) = New Form1()
+
+        childForms(childForm).MdiParent = Me
+        ' Str puts a leading space before a positive number, so note 3 is titled "Note  3" with
+        ' two spaces.
+        childForms(childForm).Text = "Note " & Str(childForm)
+
+        childForms(childForm).Show()
+
+    End Sub
+
+    Private Sub OpenFile(ByVal sender As Object, ByVal e As EventArgs)
+
+    End Sub
+
+    Private Sub SaveAsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub ExitToolsStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub PasteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub ToolBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub StatusBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub CascadeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub TileVerticalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub TileHorizontalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub ArrangeIconsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub CloseAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub MDIParent1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        OpenFilesFromCommandLine()
+        For Each ctrl As Control In Me.Controls
+            If TypeOf ctrl Is MdiClient Then
+                ' Tan matches the form's TransparencyKey, so the empty workspace behind the notes
+                ' shows through.
+                ctrl.BackColor = Color.Tan
+            End If
+        Next
+    End Sub
+
+    Private Sub NewNoteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewNoteToolStripMenuItem.Click
+        ShowNewForm(Nothing, Nothing)
+    End Sub
+
+    Private Sub OpenNoteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    End Sub
+
+
+    Private Sub OpenFilesFromCommandLine()
+
+        Dim testString As String
+
+        Dim fileName As String
+
+
+        Dim cmdArgs = My.Application.CommandLineArgs
+        For i = 0 To cmdArgs.Count - 1 Step 1
+            ' Process command line args
+            fileName = (Path.GetExtension(cmdArgs(i)))
+
+            Select Case fileName
+                Case ".nin"
+                    ' Reads the file before making the note, so an unreadable .nin file creates no
+                    ' note.
+                    testString = My.Computer.FileSystem.ReadAllText(cmdArgs(i))
+                    ShowNewForm(Nothing, Nothing)
+                    childForms(childForm).RichTextBox1.Text = testString
+                    ' Puts the caret at the start instead of after the loaded text.
+                    childForms(childForm).RichTextBox1.Select(0, 0)
+                    childForms(childForm).Text = GetFileName(cmdArgs(i))
+                    childForms(childForm).ToolStripStatusLabel1.Text = "Autosaving to " + cmdArgs(i)
+                    ' The note autosaves to this path.
+                    childForms(childForm).sfd.FileName = cmdArgs(i)
+                    childForms(childForm).ToolStripStatusLabel2.Text = "N"
+                Case Else
+                    ' Here the note is made before the read, so a failed read leaves an empty note
+                    ' behind.
+                    ShowNewForm(Nothing, Nothing)
+                    testString = My.Computer.FileSystem.ReadAllText(cmdArgs(i))
+                    childForms(childForm).RichTextBox1.Text = testString
+                    childForms(childForm).RichTextBox1.Select(0, 0)
+                    childForms(childForm).Text = GetFileName(cmdArgs(i))
+                    childForms(childForm).ToolStripStatusLabel1.Text = "Autosaving to " + cmdArgs(i)
+                    childForms(childForm).sfd.FileName = cmdArgs(i)
+                    childForms(childForm).ToolStripStatusLabel2.Text = "N"
+            End Select
+
+
+        Next
+
+    End Sub
+
+    Private Function GetFileName(ByVal vStrFullPath As String) As String
+        Dim intPos As Integer
+
+        ' InStrRev gives 0 when there is no backslash, so the whole string is returned. For
+        ' example, "C:\notes\a.nin" gives "a.nin".
+        intPos = InStrRev(vStrFullPath, "\")
+        GetFileName = Mid$(vStrFullPath, (intPos + 1))
+    End Function
+
+    Private Sub MakeNoteItOpenAllninFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        fileAssociate()
+    End Sub
+
+    Private Sub fileAssociate()
+
+    End Sub
+End Class
