@@ -76,6 +76,17 @@ Public Class NoteItTests
     End Sub
 
     <Fact>
+    Public Sub ANoteFromAFileAutosavesAndANewNoteWritesNothing()
+        Dim txt = NoteFile("b.txt", "old text")
+        Start(txt)
+        Notes()(0).RichTextBox1.Text = "new text"
+        Assert.Equal("new text", File.ReadAllText(Path.Combine(dir, "b.txt")))
+        main.NewNoteToolStripMenuItem.PerformClick()
+        Notes()(1).RichTextBox1.Text = "unsaved"
+        Assert.Equal({Path.Combine(dir, "b.txt")}, Directory.GetFiles(dir))
+    End Sub
+
+    <Fact>
     Public Sub AnUnreadableNinFileMakesNoNoteWhileAnotherFileLeavesAnEmptyOne()
         ' Windows Forms hands an exception in Load to Application.ThreadException.
         Dim failure As Exception = Nothing
