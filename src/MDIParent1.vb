@@ -7,8 +7,8 @@ Public Class MDIParent1
     ''' </summary>
     Dim childForm As Integer = 0
     ''' <summary>
-    ''' Slots 1 to 100 hold notes. Slot 0 stays empty because the counter is raised before each
-    ''' store.
+    ''' Slots from 1 on hold notes, and the array grows past 100 when more are made. Slot 0 stays
+    ''' empty because the counter is raised before each store.
     ''' </summary>
     Dim childForms(100) As Form1
     Private Sub ShowNewForm(ByVal sender As Object, ByVal e As EventArgs)
@@ -16,6 +16,7 @@ Public Class MDIParent1
         ' Make the new instance as the MDI child of this form
 
         childForm = childForm + 1
+        If childForm > UBound(childForms) Then ReDim Preserve childForms(childForm)
 
         childForms(childForm) = New Form1()
 
@@ -111,6 +112,8 @@ Public Class MDIParent1
             ' Process command line args
             fileName = (Path.GetExtension(cmdArgs(i)))
 
+            ' A file that can't be read is skipped as the comments below say, and the rest still open.
+            Try
             Select Case fileName
                 Case ".nin"
                     ' Reads the file before making the note, so an unreadable .nin file creates no
@@ -137,6 +140,8 @@ Public Class MDIParent1
                     childForms(childForm).sfd.FileName = cmdArgs(i)
                     childForms(childForm).ToolStripStatusLabel2.Text = "N"
             End Select
+            Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException
+            End Try
 
 
         Next

@@ -50,9 +50,11 @@ Public Class NoteItTests
     <Fact>
     Public Sub NewNoteWindowOpensNumberedNotes()
         Start()
-        main.NewNoteToolStripMenuItem.PerformClick()
-        main.NewNoteToolStripMenuItem.PerformClick()
-        Assert.Equal({"Note  1", "Note  2"}, Notes().Select(Function(note) note.Text))
+        For i = 1 To 101
+            main.NewNoteToolStripMenuItem.PerformClick()
+        Next
+        Assert.Equal({"Note  1", "Note  2"}, Notes().Take(2).Select(Function(note) note.Text))
+        Assert.Equal("Note  101", Notes().Last().Text)
         Assert.All(Notes(), Sub(note) Assert.False(note.RichTextBox1.ReadOnly))
     End Sub
 
@@ -87,20 +89,19 @@ Public Class NoteItTests
     End Sub
 
     <Fact>
-    Public Sub AnUnreadableNinFileMakesNoNoteWhileAnotherFileLeavesAnEmptyOne()
+    Public Sub AnUnreadableNinFileMakesNoNoteWhileAnotherFileLeavesAnEmptyOneAndTheRestOpen()
         ' Windows Forms hands an exception in Load to Application.ThreadException.
         Dim failure As Exception = Nothing
         Dim handler As Threading.ThreadExceptionEventHandler = Sub(sender, e) failure = e.Exception
         AddHandler Application.ThreadException, handler
         Try
-            Start(Path.Combine(dir, "gone.nin"))
-            Assert.IsAssignableFrom(Of IOException)(failure)
-            Assert.Empty(main.MdiChildren)
-            main.Dispose()
-            failure = Nothing
-            Start(Path.Combine(dir, "gone.txt"))
-            Assert.IsAssignableFrom(Of IOException)(failure)
-            Assert.Equal("", Notes().Single().RichTextBox1.Text)
+            Dim nin = NoteFile("a.nin", "nin text")
+            Dim txt = NoteFile("b.txt", "txt text")
+            Start(Path.Combine(dir, "gone.nin"), txt, Path.Combine(dir, "gone.txt"), nin)
+            Assert.Null(failure)
+            Assert.Equal({"txt text", "", "nin text"}, Notes().Select(Function(note) note.RichTextBox1.Text))
+            Assert.Equal({"b.txt", "Note  2", "a.nin"}, Notes().Select(Function(note) note.Text))
+            Assert.Equal(System.Drawing.Color.Tan, main.Controls.OfType(Of MdiClient)().Single().BackColor)
         Finally
             RemoveHandler Application.ThreadException, handler
         End Try
