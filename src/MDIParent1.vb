@@ -102,25 +102,25 @@ Public Class MDIParent1
 
     Private Sub OpenFilesFromCommandLine()
 
-        Dim testString As String
+        Dim fileText As String
 
-        Dim fileName As String
+        Dim extension As String
 
 
         Dim cmdArgs = My.Application.CommandLineArgs
         For i = 0 To cmdArgs.Count - 1 Step 1
             ' Process command line args
-            fileName = (Path.GetExtension(cmdArgs(i)))
+            extension = Path.GetExtension(cmdArgs(i))
 
             ' A file that can't be read is skipped as the comments below say, and the rest still open.
             Try
-            Select Case fileName
+            Select Case extension
                 Case ".nin"
                     ' Reads the file before making the note, so an unreadable .nin file creates no
                     ' note.
-                    testString = My.Computer.FileSystem.ReadAllText(cmdArgs(i))
+                    fileText = My.Computer.FileSystem.ReadAllText(cmdArgs(i))
                     ShowNewForm(Nothing, Nothing)
-                    childForms(childForm).RichTextBox1.Text = testString
+                    childForms(childForm).RichTextBox1.Text = fileText
                     ' Puts the caret at the start instead of after the loaded text.
                     childForms(childForm).RichTextBox1.Select(0, 0)
                     childForms(childForm).Text = GetFileName(cmdArgs(i))
@@ -132,8 +132,8 @@ Public Class MDIParent1
                     ' Here the note is made before the read, so a failed read leaves an empty note
                     ' behind.
                     ShowNewForm(Nothing, Nothing)
-                    testString = My.Computer.FileSystem.ReadAllText(cmdArgs(i))
-                    childForms(childForm).RichTextBox1.Text = testString
+                    fileText = My.Computer.FileSystem.ReadAllText(cmdArgs(i))
+                    childForms(childForm).RichTextBox1.Text = fileText
                     childForms(childForm).RichTextBox1.Select(0, 0)
                     childForms(childForm).Text = GetFileName(cmdArgs(i))
                     childForms(childForm).ToolStripStatusLabel1.Text = "Autosaving to " + cmdArgs(i)
