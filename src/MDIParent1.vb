@@ -5,7 +5,7 @@ Public Class MDIParent1
     ''' Count of notes made so far. It is never lowered, so closing a note does not free its number
     ''' or its slot.
     ''' </summary>
-    Dim childForm As Integer = 0
+    Dim childFormCount As Integer = 0
     ''' <summary>
     ''' Slots from 1 on hold notes, and the array grows past 100 when more are made. Slot 0 stays
     ''' empty because the counter is raised before each store.
@@ -15,17 +15,17 @@ Public Class MDIParent1
         ' Create a new instance of the form to be created as a child form
         ' Make the new instance as the MDI child of this form
 
-        childForm = childForm + 1
-        If childForm > UBound(childForms) Then ReDim Preserve childForms(childForm)
+        childFormCount = childFormCount + 1
+        If childFormCount > UBound(childForms) Then ReDim Preserve childForms(childFormCount)
 
-        childForms(childForm) = New Form1()
+        childForms(childFormCount) = New Form1()
 
-        childForms(childForm).MdiParent = Me
+        childForms(childFormCount).MdiParent = Me
         ' Str puts a leading space before a positive number, so note 3 is titled "Note  3" with
         ' two spaces.
-        childForms(childForm).Text = "Note " & Str(childForm)
+        childForms(childFormCount).Text = "Note " & Str(childFormCount)
 
-        childForms(childForm).Show()
+        childForms(childFormCount).Show()
 
     End Sub
 
@@ -120,25 +120,25 @@ Public Class MDIParent1
                     ' note.
                     fileText = My.Computer.FileSystem.ReadAllText(cmdArgs(i))
                     ShowNewForm(Nothing, Nothing)
-                    childForms(childForm).RichTextBox1.Text = fileText
+                    childForms(childFormCount).RichTextBox1.Text = fileText
                     ' Puts the caret at the start instead of after the loaded text.
-                    childForms(childForm).RichTextBox1.Select(0, 0)
-                    childForms(childForm).Text = GetFileName(cmdArgs(i))
-                    childForms(childForm).ToolStripStatusLabel1.Text = "Autosaving to " + cmdArgs(i)
+                    childForms(childFormCount).RichTextBox1.Select(0, 0)
+                    childForms(childFormCount).Text = GetFileName(cmdArgs(i))
+                    childForms(childFormCount).ToolStripStatusLabel1.Text = "Autosaving to " + cmdArgs(i)
                     ' The note autosaves to this path.
-                    childForms(childForm).sfd.FileName = cmdArgs(i)
-                    childForms(childForm).ToolStripStatusLabel2.Text = "N"
+                    childForms(childFormCount).sfd.FileName = cmdArgs(i)
+                    childForms(childFormCount).ToolStripStatusLabel2.Text = "N"
                 Case Else
                     ' Here the note is made before the read, so a failed read leaves an empty note
                     ' behind.
                     ShowNewForm(Nothing, Nothing)
                     fileText = My.Computer.FileSystem.ReadAllText(cmdArgs(i))
-                    childForms(childForm).RichTextBox1.Text = fileText
-                    childForms(childForm).RichTextBox1.Select(0, 0)
-                    childForms(childForm).Text = GetFileName(cmdArgs(i))
-                    childForms(childForm).ToolStripStatusLabel1.Text = "Autosaving to " + cmdArgs(i)
-                    childForms(childForm).sfd.FileName = cmdArgs(i)
-                    childForms(childForm).ToolStripStatusLabel2.Text = "N"
+                    childForms(childFormCount).RichTextBox1.Text = fileText
+                    childForms(childFormCount).RichTextBox1.Select(0, 0)
+                    childForms(childFormCount).Text = GetFileName(cmdArgs(i))
+                    childForms(childFormCount).ToolStripStatusLabel1.Text = "Autosaving to " + cmdArgs(i)
+                    childForms(childFormCount).sfd.FileName = cmdArgs(i)
+                    childForms(childFormCount).ToolStripStatusLabel2.Text = "N"
             End Select
             Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException
             End Try
