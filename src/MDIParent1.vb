@@ -108,7 +108,7 @@ Public Class MDIParent1
 
 
         Dim cmdArgs = My.Application.CommandLineArgs
-        For i = 0 To cmdArgs.Count - 1 Step 1
+        For i = 0 To cmdArgs.Count - 1
             ' Process command line args
             extension = Path.GetExtension(cmdArgs(i))
 
@@ -154,7 +154,7 @@ Public Class MDIParent1
         ' InStrRev gives 0 when there is no backslash, so the whole string is returned. For
         ' example, "C:\notes\a.nin" gives "a.nin".
         intPos = InStrRev(vStrFullPath, "\")
-        GetFileName = Mid$(vStrFullPath, (intPos + 1))
+        GetFileName = Mid$(vStrFullPath, intPos + 1)
     End Function
 
     Private Sub MakeNoteItOpenAllninFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
